@@ -51,6 +51,7 @@ Partial Class Form1
         '
         Me.TextBox参照画像フォルダ.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TextBox参照画像フォルダ.ContextMenuStrip = Me.ContextMenuStrip1
         Me.TextBox参照画像フォルダ.Location = New System.Drawing.Point(376, 24)
         Me.TextBox参照画像フォルダ.Name = "TextBox参照画像フォルダ"
         Me.TextBox参照画像フォルダ.Size = New System.Drawing.Size(920, 38)
@@ -112,6 +113,7 @@ Partial Class Form1
         '
         Me.TextBox入力画像フォルダ.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TextBox入力画像フォルダ.ContextMenuStrip = Me.ContextMenuStrip1
         Me.TextBox入力画像フォルダ.Location = New System.Drawing.Point(376, 88)
         Me.TextBox入力画像フォルダ.Name = "TextBox入力画像フォルダ"
         Me.TextBox入力画像フォルダ.Size = New System.Drawing.Size(920, 38)
@@ -133,6 +135,7 @@ Partial Class Form1
         '
         Me.TextBox出力画像フォルダ.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TextBox出力画像フォルダ.ContextMenuStrip = Me.ContextMenuStrip1
         Me.TextBox出力画像フォルダ.Location = New System.Drawing.Point(376, 140)
         Me.TextBox出力画像フォルダ.Name = "TextBox出力画像フォルダ"
         Me.TextBox出力画像フォルダ.Size = New System.Drawing.Size(920, 38)

@@ -186,11 +186,17 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem貼り付け_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem貼り付け.Click
-
+        Dim selectTextBox = SelectedTextBox()
+        If Not IsNothing(selectTextBox) Then
+            selectTextBox.Paste()
+        End If
     End Sub
 
     Private Sub ToolStripMenuItemコピー_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemコピー.Click
-
+        Dim selectTextBox = SelectedTextBox()
+        If Not IsNothing(selectTextBox) Then
+            selectTextBox.Copy()
+        End If
     End Sub
     Private Function SelectedTextBox() As TextBox
         Dim b As TextBox
