@@ -102,18 +102,20 @@ Public Class Form1
         ' A reference with no property items creates no output file.
         If 転写先img.PropertyItems Is Nothing OrElse
            転写先img.PropertyItems.Length = 0 Then
+            転写先img.Dispose()
+            転写元img.Dispose()
             Exit Sub
         End If
-        ' Stays at the run time when the reference has no ASCII capture-date tag, so the modified
-        ' date then becomes the current time.
+        ' Stays at the run time when the reference has no readable ASCII capture-date tag, so the
+        ' modified date then becomes the current time.
         Dim 更新日Now As Date = Now
         Dim item = 転写先img.PropertyItems(0)
 
         For Each item In 転写先img.PropertyItems
             Dim sounyu As Boolean = False
             Select Case item.Id
-                ' Exif GPS tags 2 and 4 are the latitude and longitude values.
-                Case 2, 4 '緯度, 経度
+                ' Exif GPS tags 1 to 4 are the latitude and longitude references (N/S, E/W) and values.
+                Case 1, 2, 3, 4 '緯度, 経度
                     If addLocation Then sounyu = True
 
                 ' Exif DateTimeOriginal.
@@ -156,8 +158,11 @@ Public Class Form1
         Const DateTakenDateFormat As String = "yyyy:MM:dd HH:mm:ss"
         Dim dateString As String = Encoding.ASCII.GetString(item.Value)
         Dim value As String = dateString.Trim(ChrW(0))
-        ' "2019:05:03 14:22:10" parses after trailing NULs are trimmed; any other shape throws.
-        Return DateTime.ParseExact(value, DateTakenDateFormat, Nothing)
+        ' "2019:05:03 14:22:10" parses after trailing NULs are trimmed, spaces around it allowed;
+        ' any other shape, such as a blank date, gives the current time.
+        Dim result As Date
+        If DateTime.TryParseExact(value, DateTakenDateFormat, Nothing, Globalization.DateTimeStyles.AllowWhiteSpaces, result) Then Return result
+        Return Now
     End Function
 
 

@@ -64,6 +64,10 @@ Public Class Form1Tests
             File.Copy(Reference, Path.Combine(referenceFolder, name))
             SavePlainJpeg(Path.Combine(inputFolder, name))
         Next
+        ' A reference whose capture date is left blank, as some cameras write it.
+        Dim latin1 = Text.Encoding.GetEncoding(28591)
+        File.WriteAllText(Path.Combine(referenceFolder, "blank.jpg"), File.ReadAllText(Reference, latin1).Replace("2019:05:03 14:22:10", "    :  :     :  :  "), latin1)
+        SavePlainJpeg(Path.Combine(inputFolder, "blank.jpg"))
         SavePlainJpeg(Path.Combine(inputFolder, "lonely.jpg"))
         SavePlainJpeg(Path.Combine(inputFolder, "plain.jpg"))
         SavePlainJpeg(Path.Combine(referenceFolder, "plain.jpg"))
@@ -81,13 +85,13 @@ Public Class Form1Tests
 
         Dim written = Directory.GetFiles(outputFolder, "*", SearchOption.AllDirectories)
         Array.Sort(written)
-        Assert.Equal({Path.Combine(outputFolder, "a.jpg"), Path.Combine(outputFolder, "sub", "b.jpg")}, written)
-        For Each p In written
+        Assert.Equal({Path.Combine(outputFolder, "a.jpg"), Path.Combine(outputFolder, "blank.jpg"), Path.Combine(outputFolder, "sub", "b.jpg")}, written)
+        For Each p In {written(0), written(2)}
             Assert.Equal(New Date(2019, 5, 3, 14, 22, 10), File.GetLastWriteTime(p))
         Next
         Assert.True(form.ProgressBar.Visible)
-        Assert.Equal(5, form.ProgressBar.Maximum)
-        Assert.Equal(5, form.ProgressBar.Value)
+        Assert.Equal(6, form.ProgressBar.Maximum)
+        Assert.Equal(6, form.ProgressBar.Value)
     End Sub
 
     <Fact>
