@@ -96,22 +96,22 @@ Public Class Form1
 
         ' The image loaded from the target path receives the properties; the reference image
         ' supplies them.
-        Dim 転写元img = New Bitmap(対象path)
+        Dim 対象img = New Bitmap(対象path)
         'Exifあり 
-        Dim 転写先img = New Bitmap(参照path)
+        Dim 参照img = New Bitmap(参照path)
         ' A reference with no property items creates no output file.
-        If 転写先img.PropertyItems Is Nothing OrElse
-           転写先img.PropertyItems.Length = 0 Then
-            転写先img.Dispose()
-            転写元img.Dispose()
+        If 参照img.PropertyItems Is Nothing OrElse
+           参照img.PropertyItems.Length = 0 Then
+            参照img.Dispose()
+            対象img.Dispose()
             Exit Sub
         End If
         ' Stays at the run time when the reference has no readable ASCII capture-date tag, so the
         ' modified date then becomes the current time.
         Dim 更新日Now As Date = Now
-        Dim item = 転写先img.PropertyItems(0)
+        Dim item = 参照img.PropertyItems(0)
 
-        For Each item In 転写先img.PropertyItems
+        For Each item In 参照img.PropertyItems
             Dim sounyu As Boolean = False
             Select Case item.Id
                 ' Exif GPS tags 1 to 4 are the latitude and longitude references (N/S, E/W) and values.
@@ -132,19 +132,19 @@ Public Class Form1
 
             If sounyu Then
 
-                転写元img.SetPropertyItem(item)
+                対象img.SetPropertyItem(item)
             End If
         Next
-        転写元img.Save(保存path, ImageFormat.Jpeg)
+        対象img.Save(保存path, ImageFormat.Jpeg)
 
         If CheckBox更新日を撮影日にする.Checked AndAlso
            Not IsNothing(更新日Now) Then
             File.SetLastWriteTime(保存path, 更新日Now)
         End If
 
-        転写先img.Dispose()
+        参照img.Dispose()
 
-        転写元img.Dispose()
+        対象img.Dispose()
     End Sub
 
     Private Sub 保存フォルダ確認(保存path As String)
