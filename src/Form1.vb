@@ -109,7 +109,6 @@ Public Class Form1
         ' Stays at the run time when the reference has no readable ASCII capture-date tag, so the
         ' modified date then becomes the current time.
         Dim 更新日Now As Date = Now
-        Dim item = 参照img.PropertyItems(0)
 
         For Each item In 参照img.PropertyItems
             Dim sounyu As Boolean = False
